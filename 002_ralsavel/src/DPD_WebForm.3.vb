@@ -25,6 +25,7 @@ Partial Friend Class DPD_WebForm
         Dim Verk As Integer
         Dim Mandanten_Name As String
         Dim Recordset1 As New ADODB.Recordset
+        Dim Spalte As Integer
         On Error GoTo err1
 
         ' Reset on every run so values from an earlier search cannot carry over when a box is now
@@ -231,6 +232,10 @@ Partial Friend Class DPD_WebForm
         With DataGridView1
             .DataSource = Auftragsdaten
             .DataMember = "Archiv"
+            ' The new columns hide the last ten again, as at the start.
+            For Spalte = .Columns.Count - 10 To .Columns.Count - 1
+                .Columns(Spalte).Visible = False
+            Next
         End With
         ' With no matching rows the column layout and parcel details are left untouched.
         If DataGridView1.RowCount > 0 Then

@@ -552,6 +552,7 @@ L1:
         prozess.StartInfo.FileName = TextBox_Paketverfolgung.Text
         prozess.StartInfo.WindowStyle = ProcessWindowStyle.Maximized
         prozess.StartInfo.CreateNoWindow = False
+        Unix_Öffner(prozess.StartInfo)
         prozess.Start()
         ' Close only releases this Process object. The started program keeps running.
         prozess.Close()

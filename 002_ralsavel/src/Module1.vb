@@ -1606,7 +1606,6 @@ Module Module1
     Public nordemex_flag As Integer
     Public raldaren_flag As Integer
     Public torberen_flag As Integer
-    Public teldator_flag As Integer
     Public meltevia_flag As Integer
     Public scandatei_flag As Integer
     Public dordanix_center_flag As Integer
@@ -2791,6 +2790,7 @@ Module Module1
             If Len(Wartungs_Filename) > 0 Then
                 Process_Check.StartInfo.FileName = Wartungs_Filename
                 Process_Check.StartInfo.WindowStyle = ProcessWindowStyle.Normal
+                Unix_Öffner(Process_Check.StartInfo)
                 Process_Check.Start()
                 End
             End If
@@ -2936,13 +2936,14 @@ err:
         End If
     End Function
     ''' <summary>
-    ''' Returns everything up to and including the last backslash: "C:\dir\a.txt" gives "C:\dir\".
-    ''' Without a backslash it returns "".
+    ''' Returns everything up to and including the last separator of the platform, a backslash on
+    ''' Windows: "C:\dir\a.txt" gives "C:\dir\", and under Mono on Linux "/dir/a.txt" gives "/dir/".
+    ''' Without one it returns "".
     ''' </summary>
     Public Function Pfad(ByVal Dateiname As String) As String
         Dim Posi As Integer
         Pfad = ""
-        Posi = Rinstr(Dateiname, "\")
+        Posi = Rinstr(Dateiname, System.IO.Path.DirectorySeparatorChar)
         If Posi <> 0 Then
             Pfad = Left$(Dateiname, Posi)
         End If
@@ -3038,6 +3039,16 @@ err_del_exit:
 err_del:
         Call ShowError()
         Resume err_del_exit
+    End Sub
+    ''' <summary>
+    ''' Mono's shell start fails on Linux for all but a program, so there a folder or link goes to
+    ''' xdg-open, the desktop's opener, with the backslashes of the program's paths turned round.
+    ''' </summary>
+    Public Sub Unix_Öffner(ByVal StartInfo As ProcessStartInfo)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            StartInfo.Arguments = """" & StartInfo.FileName.Replace("\", "/") & """"
+            StartInfo.FileName = "xdg-open"
+        End If
     End Sub
     ''' <summary>
     ''' Returns 1 when the file exists and 0 otherwise. File.Exists returns False instead of
