@@ -24,22 +24,35 @@ Module Testhilfen
         Return ordner
     End Function
 
+    <ThreadStatic> Private wächter As Timer
+    Private ReadOnly gesehen As New List(Of String)
+    Private antwort As Action(Of Form)
+
     ''' <summary>
-    ''' Runs aktion while a timer closes each message box, noting its text, and hands every other
-    ''' modal dialog to dialog.
+    ''' From now on a timer of this thread closes each message box, noting its text, and hands every
+    ''' other modal dialog to the answer that Meldungen gives, so that no test waits for a box.
+    ''' </summary>
+    Sub Wachen()
+        If wächter IsNot Nothing Then Exit Sub
+        wächter = New Timer With {.Interval = 100}
+        AddHandler wächter.Tick, Sub() Beantworten(AddressOf gesehen.Add, antwort)
+        wächter.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Runs aktion, answering its dialogs with dialog; returns the texts of its message boxes.
     ''' </summary>
     Function Meldungen(aktion As Action, Optional dialog As Action(Of Form) = Nothing) As List(Of String)
-        Dim liste As New List(Of String)
-        Dim zeit As New Timer With {.Interval = 100}
-        AddHandler zeit.Tick, Sub() Beantworten(AddressOf liste.Add, dialog)
-        zeit.Start()
+        Wachen()
+        gesehen.Clear()
+        antwort = dialog
         Try
             aktion()
             Warten()
         Finally
-            zeit.Dispose()
+            antwort = Nothing
         End Try
-        Return liste
+        Return gesehen.ToList()
     End Function
 
     Sub Beantworten(meldung As Action(Of String), dialog As Action(Of Form))

@@ -13,6 +13,7 @@ Public Class Paketverfolgungstests
     End Function
 
     Private Shared Function Geöffnet(link As String) As DPD_WebForm
+        Wachen()
         Module1.Paketverfolgung_Link = link
         Dim form As New DPD_WebForm
         form.Show()

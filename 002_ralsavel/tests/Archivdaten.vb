@@ -53,6 +53,7 @@ Module Archivdaten
     ''' Opens the main window as the program does, with this folder as the program folder.
     ''' </summary>
     Function Starten(ordner As String) As DPD_WebForm
+        Wachen()
         Module1.actpfad = ordner
         Dim form As New DPD_WebForm
         form.Show()
