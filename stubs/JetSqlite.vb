@@ -1,6 +1,7 @@
 ' What the ADODB and OleDb replacements in stubs/ share in place of the Jet OLE DB provider: the
 ' SQLite file that a Jet connection string names, and Jet SQL turned into SQLite's where the two
 ' differ.
+Imports System.IO
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 

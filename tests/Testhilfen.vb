@@ -55,6 +55,11 @@ Module Testhilfen
         Return gesehen.ToList()
     End Function
 
+    Private ReadOnly offen_seit As New Dictionary(Of Form, Date)
+
+    ''' <summary>
+    ''' A dialog still open after 20 seconds is closed, so that a test fails instead of waiting.
+    ''' </summary>
     Sub Beantworten(meldung As Action(Of String), dialog As Action(Of Form))
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             ' Mono's message box keeps its text in this field.
@@ -62,8 +67,13 @@ Module Testhilfen
             If text IsNot Nothing Then
                 meldung(text.GetValue(f))
                 f.Close()
-            ElseIf f.Modal AndAlso dialog IsNot Nothing Then
-                dialog(f)
+            ElseIf f.Modal Then
+                If Not offen_seit.ContainsKey(f) Then offen_seit(f) = Date.Now
+                If Date.Now > offen_seit(f).AddSeconds(20) Then
+                    f.Close()
+                ElseIf dialog IsNot Nothing Then
+                    dialog(f)
+                End If
             End If
         Next
     End Sub

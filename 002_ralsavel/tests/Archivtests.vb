@@ -120,6 +120,7 @@ Public Class Archivtests
         Dim form As DPD_WebForm = Starten(ordner)
         Dim daten As String = File.ReadAllLines(Path.Combine(ordner, "pvlg.txt"))(0)
         Dim gezeigt As String = Nothing
+        Dim gewählt As Integer
 
         Testhilfen.Meldungen(
             Sub() form.AnfangswerteToolStripMenuItem.PerformClick(),
@@ -129,11 +130,15 @@ Public Class Archivtests
                     Dim auswahl As OpenFileDialog = Application.OpenForms.OfType(Of AllgemeinInp)().Single().OpenFileDialog1
                     Feld(auswahl, "fileNameComboBox").Text = Path.Combine(daten, "Archiv.mdb")
                     Feld(auswahl, "openSaveButton").PerformClick()
+                    gewählt = 1
                 ElseIf gezeigt Is Nothing Then
                     gezeigt = String.Join("|", anfangswerte.TextBox1.Text, anfangswerte.TextBox2.Text, anfangswerte.TextBox3.Text, anfangswerte.TextBox4.Text)
                     ' Outside the timer's tick, since the file dialog waits for it.
                     anfangswerte.BeginInvoke(Sub() anfangswerte.AuswButton.PerformClick())
-                ElseIf anfangswerte.TextBox1.Text = daten & "/" Then
+                ElseIf gewählt > 0 Then
+                    ' A few ticks after the choice, when the file dialog has gone.
+                    gewählt += 1
+                    If gewählt < 4 Then Exit Sub
                     anfangswerte.TextBox4.Text = "200"
                     anfangswerte.SpeichernButton.PerformClick()
                 End If
