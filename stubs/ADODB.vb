@@ -48,6 +48,7 @@ Namespace Global.ADODB
     Public Class Recordset
         Private verbindung As SqliteConnection
         Private tabelle As String
+        Private abfrage As String
         Private indexSpalten As String()
         Private zeilenIds As New List(Of Long)
         Friend Namen As String() = {}
@@ -61,18 +62,21 @@ Namespace Global.ADODB
         Public Sub Open(Source As String, ActiveConnection As Connection, CursorType As CursorTypeEnum, LockType As LockTypeEnum, Optional Options As Integer = CommandTypeEnum.adCmdUnspecified)
             verbindung = ActiveConnection.Sqlite
             tabelle = Nothing
+            abfrage = Nothing
+            indexSpalten = Nothing
             If Options = CommandTypeEnum.adCmdTableDirect OrElse Not Source.TrimStart().StartsWith("SELECT", StringComparison.OrdinalIgnoreCase) Then
                 tabelle = Source.Trim()
-                Lesen("")
             Else
-                Lesen(Jet.Übersetzen(Source))
+                abfrage = Jet.Übersetzen(Source)
             End If
+            Lesen()
         End Sub
 
         ''' <summary>
         ''' A table is read with its rowid, kept aside for Delete; the rows then follow the index.
         ''' </summary>
-        Private Sub Lesen(sql As String)
+        Private Sub Lesen()
+            Dim sql As String = abfrage
             Dim erste As Integer = 0
             If tabelle IsNot Nothing Then
                 sql = "SELECT rowid, * FROM [" & tabelle & "]"
@@ -122,7 +126,7 @@ Namespace Global.ADODB
                 End Using
                 If spalten.Count = 0 Then Throw New ArgumentException("Index " & value & " nicht gefunden")
                 indexSpalten = spalten.ToArray()
-                Lesen("")
+                Lesen()
             End Set
         End Property
 
@@ -180,7 +184,6 @@ Namespace Global.ADODB
         Public Sub Close()
             Zeilen.Clear()
             zeilenIds.Clear()
-            indexSpalten = Nothing
         End Sub
     End Class
 

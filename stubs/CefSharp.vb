@@ -80,7 +80,7 @@ Namespace Global.CefSharp.WinForms
         End Sub
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
-            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor, TextFormatFlags.WordBreak)
+            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor, TextFormatFlags.WordBreak Or TextFormatFlags.NoPrefix)
         End Sub
     End Class
 
