@@ -81,7 +81,8 @@ Module Testhilfen
     ''' <summary>
     ''' The tests' own entry for a process of its own: Module1.Main, while message boxes and dialogs
     ''' are answered and written to standard output; the main window, once shown, is written out and
-    ''' given the step that RALSAVEL_SCHRITT names: "schliessen" or "klick:Name:n" (n clicks).
+    ''' given the step that RALSAVEL_SCHRITT names: "schliessen", "klick:Name:n" (n clicks), or
+    ''' none for any other word.
     ''' </summary>
     Sub Main()
         Dim sichtbar As Integer
