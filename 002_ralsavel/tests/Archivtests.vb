@@ -62,11 +62,6 @@ Public Class Archivtests
         form.Ort_TextBox.Text = "Mü%"
         Assert.Equal({"g-z1"}, Zeilen(form))
 
-        ' Text compares without regard to case, as with Jet.
-        form.Button1.PerformClick()
-        form.Ort_TextBox.Text = "wien"
-        Assert.Equal({"g-z2"}, Zeilen(form))
-
         form.Button1.PerformClick()
         form.Seek_ComboBox.SelectedItem = "Name_1"
         form.Seek_TextBox.Text = "Olaf Alt"

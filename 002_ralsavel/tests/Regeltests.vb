@@ -99,6 +99,9 @@ Public Class Regeltests
         Assert.Empty(Zeilen(form))
         form.Ort_TextBox.Text = "Wien"
         Assert.Equal({"g-z2"}, Zeilen(form))
+        ' Without regard to case, as with Jet.
+        form.Ort_TextBox.Text = "wien"
+        Assert.Equal({"g-z2"}, Zeilen(form))
         form.Hide()
     End Sub
 
