@@ -30,6 +30,11 @@ Namespace Global.ADODB
         adAffectCurrent = 1
     End Enum
 
+    Public Enum ObjectStateEnum
+        adStateClosed = 0
+        adStateOpen = 1
+    End Enum
+
     Public Class Connection
         Friend Sqlite As SqliteConnection
 
@@ -54,6 +59,7 @@ Namespace Global.ADODB
         Friend Namen As String() = {}
         Friend Zeilen As New List(Of Object())
         Friend Zeile As Integer
+        Private offen As Boolean
 
         ''' <summary>
         ''' With adCmdTableDirect, or a plain name, the whole table; a SELECT runs as given, in
@@ -70,7 +76,14 @@ Namespace Global.ADODB
                 abfrage = Jet.Übersetzen(Source)
             End If
             Lesen()
+            offen = True
         End Sub
+
+        Public ReadOnly Property State As ObjectStateEnum
+            Get
+                Return If(offen, ObjectStateEnum.adStateOpen, ObjectStateEnum.adStateClosed)
+            End Get
+        End Property
 
         ''' <summary>
         ''' A table is read with its rowid, kept aside for Delete; the rows then follow the index.
@@ -184,6 +197,7 @@ Namespace Global.ADODB
         Public Sub Close()
             Zeilen.Clear()
             zeilenIds.Clear()
+            offen = False
         End Sub
     End Class
 

@@ -1681,29 +1681,29 @@ Module Module1
     Private Declare Function GetExitCodeProcess Lib "Kernel32" Alias "GetExitCodeProcess" (ByVal hProcess As Long, lpExitCode As Long) As Long
     Private Declare Function OpenProcess Lib "Kernel32" Alias "OpenProcess" (ByVal dwDesiredAccess As Long, ByVal bInheritHandle As Long, ByVal dwProcessId As Long) As Long
     Private Declare Function CreateToolhelpSnapshot Lib "Kernel32" Alias "CreateToolhelp32Snapshot" (ByVal lFlgas As Long, ByVal lProcessID As Long) As Long
-    Private Declare Function ProcessFirst Lib "Kernel32" Alias "Process32First" (ByVal hSnapshot As Long, uProcess As PROCESSENTRY32) As Long
-    Private Declare Function ProcessNext Lib "Kernel32" Alias "Process32Next" (ByVal hSnapshot As Long, uProcess As PROCESSENTRY32) As Long
-    Private Declare Sub CloseHandle2 Lib "Kernel32" (ByVal hPass As Long)
+    Private Declare Function ProcessFirst Lib "Kernel32" Alias "Process32First" (ByVal hSnapshot As Long, ByRef uProcess As PROCESSENTRY32) As Long
+    Private Declare Function ProcessNext Lib "Kernel32" Alias "Process32Next" (ByVal hSnapshot As Long, ByRef uProcess As PROCESSENTRY32) As Long
+    Private Declare Sub CloseHandle2 Lib "Kernel32" Alias "CloseHandle" (ByVal hPass As Long)
     ''' <summary>
     ''' Snapshot flag for the process list only.
     ''' </summary>
     Private Const TH32CS_SNAPPROCESS As Long = 2&
     Private Const MAX_PATH As Long = 260&
     ''' <summary>
-    ''' Receives one entry from Process32First and Process32Next. szexeFile is preset to a
-    ''' MAX_PATH-long buffer before the first call, as IsEXERunning does.
+    ''' Receives one entry from Process32First and Process32Next, in the native layout: 32-bit
+    ''' fields, a pointer-sized heap ID and the name inline in MAX_PATH characters.
     ''' </summary>
     Private Structure PROCESSENTRY32
-        Dim dwSize As Long
-        Dim cntUsage As Long
-        Dim th32ProcessID As Long
-        Dim th32DefaultHeapID As Long
-        Dim th32ModuleID As Long
-        Dim cntThreads As Long
-        Dim th32ParentProcessID As Long
-        Dim pcPriClassBase As Long
-        Dim dwflags As Long
-        Dim szexeFile As String
+        Dim dwSize As Integer
+        Dim cntUsage As Integer
+        Dim th32ProcessID As Integer
+        Dim th32DefaultHeapID As IntPtr
+        Dim th32ModuleID As Integer
+        Dim cntThreads As Integer
+        Dim th32ParentProcessID As Integer
+        Dim pcPriClassBase As Integer
+        Dim dwflags As Integer
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=MAX_PATH)> Dim szexeFile As String
     End Structure
 
     Public Declare Function CreateEllipticRgn Lib "gdi32" (ByVal X1 As Long, ByVal Y1 As Long, ByVal X2 As Long, ByVal Y2 As Long) As Long
@@ -1934,7 +1934,7 @@ Module Module1
         If hSnapshot <> 0 Then
             ' dwSize must be set before Process32First, which checks it against the structure size
             ' it expects.
-            uProcess.dwSize = Len(uProcess)
+            uProcess.dwSize = Marshal.SizeOf(uProcess)
             lRetVal = ProcessFirst(hSnapshot, uProcess)
 
             Do While lRetVal <> 0
@@ -2407,6 +2407,7 @@ local_exit:
         Exit Sub
 local_error:
         ShowError()
+        If sAccount.State = ObjectStateEnum.adStateOpen Then sAccount.Close()
         Resume local_exit
     End Sub
     ' .def Function Check_Datei_Vorhanden(ByVal Pfad_Datei As String) as Integer

@@ -377,6 +377,7 @@ Error_Handler:
             Call ShowError()
             MsgBox("Funktion Load_Anfangswerte", vbInformation)
         End If
+        If reader IsNot Nothing Then reader.Close()
         Resume Ende
 
     End Sub

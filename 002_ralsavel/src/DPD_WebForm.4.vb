@@ -34,6 +34,7 @@ Partial Class DPD_WebForm
 
         ' Cleared first so a row with missing data never shows the previous row's values.
         Paket_Info_Label.Text = ""
+        If Mandant_PictureBox.Image IsNot Nothing Then Mandant_PictureBox.Image.Dispose()
         Mandant_PictureBox.Image = Nothing
         Empfängeradresse_Label.Text = ""
 
@@ -107,7 +108,7 @@ Partial Class DPD_WebForm
             Zeile2_Str = Zeile2_Str + DataGridView1.SelectedRows.Item(0).Cells("Land").Value + "-"
         End If
         If IsDBNull(DataGridView1.SelectedRows.Item(0).Cells("Plz").Value) = False Then
-            Zeile2_Str = Zeile2_Str + DataGridView1.SelectedRows.Item(0).Cells("Plz").Value
+            Zeile2_Str = Zeile2_Str + DataGridView1.SelectedRows.Item(0).Cells("Plz").Value + " "
         End If
         If IsDBNull(DataGridView1.SelectedRows.Item(0).Cells("Ort").Value) = False Then
             Zeile2_Str = Zeile2_Str + DataGridView1.SelectedRows.Item(0).Cells("Ort").Value
@@ -225,6 +226,7 @@ Exit_Sub:
         Exit Sub
 ERR_Sub:
         ShowError()
+        If rst.State = ObjectStateEnum.adStateOpen Then rst.Close()
         Resume Exit_Sub
 
     End Sub

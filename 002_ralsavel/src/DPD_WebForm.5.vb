@@ -35,9 +35,9 @@ L0:
         Exit Sub
 L1:
         ErrorStr = Err.Number
-        ' VB errors 53 (file not found) and 76 (path not found) are ignored without a message. All
-        ' other errors close the writer and are reported.
-        If ErrorStr <> "53" And ErrorStr <> "76" Then
+        ' VB error 53 (file not found) is ignored without a message. All other errors, 76 (path not
+        ' found) among them, close the writer and are reported.
+        If ErrorStr <> "53" Then
             If SW_file IsNot Nothing Then SW_file.Close()
             Call ShowError()
         End If
@@ -79,6 +79,7 @@ L1:
         ' A missing file, e.g. on first start, leaves the designer widths unchanged and shows no
         ' message.
         If ErrorStr <> "53" And ErrorStr <> "76" Then
+            If fe IsNot Nothing Then fe.Close()
             Call ShowError()
         End If
         Resume L0

@@ -58,25 +58,26 @@ Module Module1
     "CreateToolhelp32Snapshot" (ByVal lFlgas As Long, _
     ByVal lProcessID As Long) As Long
     Private Declare Function ProcessFirst Lib "Kernel32" Alias "Process32First" _
-   (ByVal hSnapshot As Long, uProcess As PROCESSENTRY32) As Long
+   (ByVal hSnapshot As Long, ByRef uProcess As PROCESSENTRY32) As Long
     Private Declare Function ProcessNext Lib "Kernel32" Alias "Process32Next" _
-    (ByVal hSnapshot As Long, uProcess As PROCESSENTRY32) As Long
-    Private Declare Sub CloseHandle2 Lib "Kernel32" (ByVal hPass As Long)
+    (ByVal hSnapshot As Long, ByRef uProcess As PROCESSENTRY32) As Long
+    Private Declare Sub CloseHandle2 Lib "Kernel32" Alias "CloseHandle" (ByVal hPass As Long)
     'Konstanten für IsEXERunning
     Private Const TH32CS_SNAPPROCESS As Long = 2&
     Private Const MAX_PATH As Long = 260
 
+    ' Native layout: 32-bit fields, a pointer-sized heap ID and the name inline in MAX_PATH characters.
     Private Structure PROCESSENTRY32
-        Dim dwSize As Long
-        Dim cntUsage As Long
-        Dim th32ProcessID As Long
-        Dim th32DefaultHeapID As Long
-        Dim th32ModuleID As Long
-        Dim cntThreads As Long
-        Dim th32ParentProcessID As Long
-        Dim pcPriClassBase As Long
-        Dim dwflags As Long
-        Dim szexeFile As String
+        Dim dwSize As Integer
+        Dim cntUsage As Integer
+        Dim th32ProcessID As Integer
+        Dim th32DefaultHeapID As IntPtr
+        Dim th32ModuleID As Integer
+        Dim cntThreads As Integer
+        Dim th32ParentProcessID As Integer
+        Dim pcPriClassBase As Integer
+        Dim dwflags As Integer
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=MAX_PATH)> Dim szexeFile As String
     End Structure
 
     '##################################################################
@@ -2159,10 +2160,9 @@ Module Module1
 
             meinTextReader = System.IO.File.OpenText(Filenamestr_vollst)
             actzeile = meinTextReader.ReadLine
-            ' Only whether the first line holds non-blank text matters; the text itself is never
-            ' used. Dateiname_Str stays "", so a non-blank line makes the result the program
-            ' folder followed by a backslash.
+            ' A non-blank first line names the maintenance program, which lies in the program folder.
             If Len(Trim(actzeile)) > 0 Then
+                Dateiname_Str = Trim(actzeile)
                 If Mid(actpfad, Len(actpfad), 1) <> "\" Then Filenamestr = actpfad & "\" & Dateiname_Str Else Filenamestr = actpfad & Dateiname_Str
             End If
             meinTextReader.Close()
@@ -2261,7 +2261,7 @@ Module Module1
         If Not hSnapshot = 0 Then                                ' okay, Liste der Prozesse abrufbar
 
             ' Process32First requires dwSize to hold the structure size before the first call.
-            uProcess32.dwSize = Len(uProcess32)
+            uProcess32.dwSize = Marshal.SizeOf(uProcess32)
 
             lRetVal = ProcessFirst(hSnapshot, uProcess32)
 
@@ -3038,6 +3038,7 @@ err_del_exit:
         Exit Sub
 err_del:
         Call ShowError()
+        If tbl_del.State = ADODB.ObjectStateEnum.adStateOpen Then tbl_del.Close()
         Resume err_del_exit
     End Sub
     ''' <summary>

@@ -4,7 +4,7 @@
 Public Class Archivtests
 
     <Fact>
-    Public Sub Wartung_startet_den_Programmordner_und_endet_ohne_Fenster()
+    Public Sub Wartung_startet_das_Wartungsprogramm_und_endet_ohne_Fenster()
         Dim protokoll As String = Aufgezeichnete_Öffnungen()
         Dim ordner As String = Programmordner()
         File.WriteAllText(Path.Combine(ordner, "wartung.txt"), "Wartung" & vbCrLf)
@@ -12,7 +12,7 @@ Public Class Archivtests
         Dim ausgabe As String = Im_eigenen_Prozess(ordner, "warten")
 
         Assert.DoesNotContain("FENSTER", ausgabe)
-        Assert.Equal(ordner & "/", File.ReadAllText(protokoll).Trim())
+        Assert.Equal(ordner & "/Wartung", File.ReadAllText(protokoll).Trim())
     End Sub
 
     <Fact>
@@ -85,7 +85,7 @@ Public Class Archivtests
     Public Sub Zeigt_Empfänger_Paketart_und_Paketnummern_des_gewählten_Auftrags()
         Dim form As DPD_WebForm = Starten(Programmordner())
 
-        Assert.Equal("Kunden-Nr.: K1" & vbLf & vbCr & "Erika Muster" & vbLf & vbCr & "Weg 1" & vbLf & vbCr & "DE-80331München" & vbLf & vbCr & "Ls-Nr.: LS-1 Re-Nr.: RE-1", form.Empfängeradresse_Label.Text)
+        Assert.Equal("Kunden-Nr.: K1" & vbLf & vbCr & "Erika Muster" & vbLf & vbCr & "Weg 1" & vbLf & vbCr & "DE-80331 München" & vbLf & vbCr & "Ls-Nr.: LS-1 Re-Nr.: RE-1", form.Empfängeradresse_Label.Text)
         Assert.Equal("NN/E12/Predict/Reifen/GG" & vbCrLf & "Listen-Nr.: 11", form.Paket_Info_Label.Text)
         Assert.NotNull(form.Mandant_PictureBox.Image)
         Assert.Equal({"0001", "9001", "0002"}, form.Paketscheinnummern_ComboBox.Items.Cast(Of String)())
