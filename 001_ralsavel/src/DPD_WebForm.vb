@@ -145,12 +145,12 @@ Fehler_aufgetreten:
 
     Public Sub Paketverfolgung_Aufrufen()
 
-        Dim display_pfad As String
+        Dim Fenstertitel As String
 
         On Error GoTo Fehler_aufgetreten
 
         ' The title is saved so it can be put back after the waiting message.
-        display_pfad = Me.Text
+        Fenstertitel = Me.Text
 
         SetHourGlass(Me)
 
@@ -159,7 +159,7 @@ Fehler_aufgetreten:
             Call Thread.Sleep(1000)
             anz_browser_aufrufe = anz_browser_aufrufe + 1
             browser.Load(TextBox_Paketverfolgung.Text)
-            Me.Text = display_pfad
+            Me.Text = Fenstertitel
         End If
 
         ' The limit is checked after the load, so the sixth counted call still loads its page

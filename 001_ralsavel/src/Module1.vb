@@ -1833,11 +1833,10 @@ Module Module1
             Datei_str = ""
             ' Open the file to read from.
             tfile = File.OpenText(wartung_datei)
-            Dim SaveSettings As String
-            SaveSettings = tfile.ReadLine           ' 1. actual data name is stored in 1. line
+            Line = tfile.ReadLine           ' 1. actual data name is stored in 1. line
 
             ' Only whether the first line holds non-blank text decides the result.
-            If Len(Trim(SaveSettings)) > 0 Then
+            If Len(Trim(Line)) > 0 Then
                 If Mid(actpfad, Len(actpfad), 1) <> "\" Then
                     wartungsdatei_str = actpfad & "\" & Datei_str
                 Else

@@ -16,13 +16,13 @@ Partial Friend Class DPD_WebForm
     ''' newest first. Any error jumps to err1, which restores the cursor and shows the error.
     ''' </summary>
     Public Sub Aufträge_Auflisten()
-        Dim Beg_Str1 As String
-        Dim Beg_Str2 As String
+        Dim Suchbegriff As String
+        Dim Suchfeld As String
         Dim DPDConnection As OleDbConnection
         Dim DPDDataAdapter As OleDbDataAdapter
         Dim stat_Where As Integer
         Dim Auftragsdaten As New DataSet
-        Dim Verk As Integer
+        Dim MandantenIndex As Integer
         Dim Mandanten_Name As String
         Dim Recordset1 As New ADODB.Recordset
         Dim Spalte As Integer
@@ -94,20 +94,20 @@ Partial Friend Class DPD_WebForm
         Else
             Ausw_Paketscheinnummer = ""
         End If
-        Beg_Str1 = ""
-        Beg_Str2 = ""
+        Suchbegriff = ""
+        Suchfeld = ""
         ' The free search applies only when both a column and a value are given. The column name
         ' from the combo is used as the field name.
         If Len(Seek_ComboBox.Text) > 0 And Len(Seek_TextBox.Text) > 0 Then
-            Beg_Str1 = Trim(Seek_TextBox.Text)
-            Beg_Str2 = Seek_ComboBox.Text
+            Suchbegriff = Trim(Seek_TextBox.Text)
+            Suchfeld = Seek_ComboBox.Text
         End If
 
-        Verk = Combo_Mandant.SelectedIndex
+        MandantenIndex = Combo_Mandant.SelectedIndex
         ' The table name is the List2 entry at the same index as the selected client plus
         ' "_Tabelle", so both lists must stay in the same order. With no client selected the index
         ' is -1, the lookup throws, and err1 handles it.
-        Mandanten_Name = List2.Items(Verk) + "_Tabelle"
+        Mandanten_Name = List2.Items(MandantenIndex) + "_Tabelle"
         SQL_AuswStr_Archiv = "SELECT * FROM " + Mandanten_Name
 
         ' stat_Where only records the date clause. Each later filter decides between WHERE and AND
@@ -196,18 +196,18 @@ Partial Friend Class DPD_WebForm
         End If
 
 
-        If Len(Beg_Str1) > 0 Then
+        If Len(Suchbegriff) > 0 Then
             If stat_Where = 1 Or Len(Ausw_Land) > 0 Or Len(Ausw_Plz) > 0 Or Len(Ausw_Ort) > 0 Or Len(Ausw_Lieferscheinnummer) > 0 Or Len(Ausw_Rechnungsnummer) > 0 Or Len(Ausw_Listennummer) > 0 Or Len(Ausw_Paketscheinnummer) > 0 Then
-                If InStr(1, Beg_Str1, "%") >= 1 Then
-                    SQL_AuswStr_Archiv = SQL_AuswStr_Archiv + " AND [" + Beg_Str2 + "] LIKE '" + SQL_Text(Beg_Str1) + "'"
+                If InStr(1, Suchbegriff, "%") >= 1 Then
+                    SQL_AuswStr_Archiv = SQL_AuswStr_Archiv + " AND [" + Suchfeld + "] LIKE '" + SQL_Text(Suchbegriff) + "'"
                 Else
-                    SQL_AuswStr_Archiv = SQL_AuswStr_Archiv + " AND [" + Beg_Str2 + "] = '" + SQL_Text(Beg_Str1) + "'"
+                    SQL_AuswStr_Archiv = SQL_AuswStr_Archiv + " AND [" + Suchfeld + "] = '" + SQL_Text(Suchbegriff) + "'"
                 End If
             Else
-                If InStr(1, Beg_Str1, "%") >= 1 Then
-                    SQL_AuswStr_Archiv = SQL_AuswStr_Archiv + " WHERE [" + Beg_Str2 + "] LIKE '" + SQL_Text(Beg_Str1) + "'"
+                If InStr(1, Suchbegriff, "%") >= 1 Then
+                    SQL_AuswStr_Archiv = SQL_AuswStr_Archiv + " WHERE [" + Suchfeld + "] LIKE '" + SQL_Text(Suchbegriff) + "'"
                 Else
-                    SQL_AuswStr_Archiv = SQL_AuswStr_Archiv + " WHERE [" + Beg_Str2 + "] = '" + SQL_Text(Beg_Str1) + "'"
+                    SQL_AuswStr_Archiv = SQL_AuswStr_Archiv + " WHERE [" + Suchfeld + "] = '" + SQL_Text(Suchbegriff) + "'"
                 End If
             End If
         End If

@@ -138,12 +138,12 @@ Error_Handler:
         Dim ArchivMDB_DS As New DataSet
         Dim _Allgemein As New AllgemeinInp
         Dim _ArchivName As String
-        Dim _RowCount As Integer
+        Dim Spalte As Integer
         Dim ConnectStr, Struktur_Name, SQL_Archiv As String
         Dim Vorblg_Rst As New ADODB.Recordset
         Dim ToolTip1, ToolTip2, ToolTip3 As New ToolTip
-        Dim X5_Connection As System.Data.OleDb.OleDbConnection
-        Dim X6_Adapter As System.Data.OleDb.OleDbDataAdapter
+        Dim DPDConnection As System.Data.OleDb.OleDbConnection
+        Dim DPDDataAdapter As System.Data.OleDb.OleDbDataAdapter
         On Error GoTo Error_Handler
 
         Application.DoEvents()
@@ -237,7 +237,7 @@ Error_Handler:
                         & "Data Source=" & ArchivName & ";"
             ArchivCurrentDB.Open(ConnectStr)
 
-            X5_Connection = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ArchivName & ";")
+            DPDConnection = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ArchivName & ";")
 
 
             Struktur_Name = List2.Items(0) + "_Tabelle"
@@ -246,28 +246,28 @@ Error_Handler:
             SQL_AuswStr_Archiv = "SELECT * FROM [" & Replace(Struktur_Name, "]", "") & "] ORDER BY [Datum] DESC"
 
 
-            X6_Adapter = New System.Data.OleDb.OleDbDataAdapter(SQL_AuswStr_Archiv, X5_Connection)
-            X6_Adapter.Fill(ArchivMDB_DS, "Aufträge")
+            DPDDataAdapter = New System.Data.OleDb.OleDbDataAdapter(SQL_AuswStr_Archiv, DPDConnection)
+            DPDDataAdapter.Fill(ArchivMDB_DS, "Aufträge")
 
 
             With DataGridView1
                 .DataSource = ArchivMDB_DS
                 .DataMember = "Aufträge"
 
-                ' This holds the last column index, not a row count. The last ten columns are
-                ' hidden, so the table needs at least ten columns or the negative index raises.
-                _RowCount = DataGridView1.Columns.Count - 1
+                ' The last ten columns are hidden, so the table needs at least ten columns or the
+                ' negative index raises.
+                Spalte = DataGridView1.Columns.Count - 1
 
-                .Columns(_RowCount).Visible = False
-                .Columns(_RowCount - 1).Visible = False
-                .Columns(_RowCount - 2).Visible = False
-                .Columns(_RowCount - 3).Visible = False
-                .Columns(_RowCount - 4).Visible = False
-                .Columns(_RowCount - 5).Visible = False
-                .Columns(_RowCount - 6).Visible = False
-                .Columns(_RowCount - 7).Visible = False
-                .Columns(_RowCount - 8).Visible = False
-                .Columns(_RowCount - 9).Visible = False
+                .Columns(Spalte).Visible = False
+                .Columns(Spalte - 1).Visible = False
+                .Columns(Spalte - 2).Visible = False
+                .Columns(Spalte - 3).Visible = False
+                .Columns(Spalte - 4).Visible = False
+                .Columns(Spalte - 5).Visible = False
+                .Columns(Spalte - 6).Visible = False
+                .Columns(Spalte - 7).Visible = False
+                .Columns(Spalte - 8).Visible = False
+                .Columns(Spalte - 9).Visible = False
 
             End With
 
@@ -297,8 +297,8 @@ Error_Handler:
             ' The search field list is the column names of the first client's table.
             Vorblg_Rst.Open(Struktur_Name, ArchivCurrentDB, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic, ADODB.CommandTypeEnum.adCmdUnspecified)
 
-            For _RowCount = 0 To Vorblg_Rst.Fields.Count - 1
-                Seek_ComboBox.Items.Add(Vorblg_Rst.Fields.Item(_RowCount).Name)
+            For Spalte = 0 To Vorblg_Rst.Fields.Count - 1
+                Seek_ComboBox.Items.Add(Vorblg_Rst.Fields.Item(Spalte).Name)
             Next
 
             Vorblg_Rst.Close()

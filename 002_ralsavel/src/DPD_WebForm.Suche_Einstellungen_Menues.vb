@@ -166,7 +166,7 @@ L1:
         Dim SQLStr As String
         Dim ActTabDef As String
         Dim actMandant As Integer
-        Dim iAnz As Integer
+        Dim MandantenIndex As Integer
         Dim rs1 As New ADODB.Recordset
         On Error GoTo L1
 
@@ -229,11 +229,11 @@ L1:
 
         Gefunden = 0
 
-        ' Client tables are tried in List2 order and the loop stops at the first hit, so iAnz then
-        ' holds the index of the matching client.
-        For iAnz = 0 To List2.Items.Count - 1
+        ' Client tables are tried in List2 order and the loop stops at the first hit, so
+        ' MandantenIndex then holds the index of the matching client.
+        For MandantenIndex = 0 To List2.Items.Count - 1
             ' Each List2 entry plus "_Tabelle" must name an existing table in ArchivCurrentDB.
-            ActTabDef = List2.Items.Item(iAnz) + "_Tabelle"
+            ActTabDef = List2.Items.Item(MandantenIndex) + "_Tabelle"
             SQLStr = "SELECT * FROM " + ActTabDef + " WHERE (" + FilterAuswStr + ")"
             rs1.Open(SQLStr, ArchivCurrentDB, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             If Not rs1.EOF Then
@@ -245,8 +245,8 @@ L1:
 
         Next
 
-        ' Gefunden stays 0 only when no table matched. iAnz is then List2.Items.Count and is not
-        ' used.
+        ' Gefunden stays 0 only when no table matched. MandantenIndex is then List2.Items.Count
+        ' and is not used.
         If Gefunden = 0 Then
 
             Call MsgBox("Kein Auftrag mit den eingegebenen Daten gefunden", vbInformation)
@@ -274,16 +274,16 @@ L1:
                 Rechnungsnummer_Textbox.Text = ""
             End If
 
-            ' List2 and Combo_Mandant must list the clients in the same order, because iAnz is
-            ' used as a Combo_Mandant index. If the match is in the current client, its orders are
-            ' listed here. Otherwise this method only changes the client selection and makes no
-            ' listing call.
-            If iAnz = actMandant Then
+            ' List2 and Combo_Mandant must list the clients in the same order, because
+            ' MandantenIndex is used as a Combo_Mandant index. If the match is in the current
+            ' client, its orders are listed here. Otherwise this method only changes the client
+            ' selection and makes no listing call.
+            If MandantenIndex = actMandant Then
                 auflisten_flag = 4 'Aufträge auflisten
                 Aufträge_Auflisten()
 
             Else
-                Combo_Mandant.SelectedIndex = iAnz  'Mandant setzen
+                Combo_Mandant.SelectedIndex = MandantenIndex  'Mandant setzen
 
             End If
         End If
