@@ -28,11 +28,6 @@ Friend Class DPD_WebForm
 
     Private Sub DPD_WebForm_Load(sender As Object, e As EventArgs) Handles Me.Load
 
-        Dim dtSet As DataSet = New DataSet()
-        Dim rsADODB As Recordset = New Recordset()
-        Dim tooltp As ToolTip = New ToolTip()
-        Dim tooltp1 As ToolTip = New ToolTip()
-        Dim tooltp2 As ToolTip = New ToolTip()
 
         On Error GoTo Fehler_aufgetreten
 
@@ -75,11 +70,6 @@ Fehler_aufgetreten:
     End Sub
     Private Sub DPD_WebForm_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
 
-        Dim dtSet As DataSet = New DataSet()
-        Dim rsADODB As Recordset = New Recordset()
-        Dim tooltp As ToolTip = New ToolTip()
-        Dim tooltp1 As ToolTip = New ToolTip()
-        Dim tooltp2 As ToolTip = New ToolTip()
 
         On Error GoTo Fehler_aufgetreten
 

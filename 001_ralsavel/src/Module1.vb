@@ -1780,7 +1780,6 @@ Module Module1
     ''' A file that exists but cannot be opened leaves 0 and shows a message.
     ''' </summary>
     Public Sub Check_USB_Stick()
-        Dim sData As String
         Dim pfad_str As String
         Dim tfile As StreamReader
 
@@ -1815,7 +1814,6 @@ Module Module1
 
         Dim wartung_datei As String
         Dim wartungsdatei_str As String
-        Dim Dateiname As String
         Dim Datei_str As String
         Check_Wartungsflagge = ""
         wartungsdatei_str = ""
@@ -2036,7 +2034,6 @@ Module Module1
     ''' </summary>
     <STAThread()>
     Public Sub Main()
-        Dim Proc As New Process()
         Try
             Dim i As Integer
             i = 0
@@ -2056,7 +2053,6 @@ Module Module1
             WeltuhrDaten(0).Zeitunterschied_Stunden = "-6"
 
 
-            Dim objWordapp As Object
 
             'Arrays erster Einsprung
             monat_name(0) = "Januar"
@@ -2130,7 +2126,7 @@ Module Module1
         ' Set first so that an exception in the Catch path returns the input unchanged.
         CheckAnführungszeichen = TextStr
         Try
-            Dim c As String, i As Integer
+            Dim i As Integer
             Dim Datenstr As String
             Dim Altstr As String
             Dim Newstr As String

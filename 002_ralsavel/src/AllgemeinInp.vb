@@ -11,7 +11,6 @@ Public Class AllgemeinInp
     End Sub
 
     Private Sub AllgemeinInp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim sx As New ADODB.Recordset
         On Error GoTo Err_Form_Load
         ' Centres the form on the primary screen, whichever screen the owner is on.
         Me.Left = (Screen.PrimaryScreen.Bounds.Width - Me.Width) / 2
@@ -30,7 +29,7 @@ Err_Form_Load:
         Resume Exit_Form_Load
     End Sub
     Sub Load_Anfangswerte()
-        Dim eingabe, neuzeile As String
+        Dim neuzeile As String
         On Error GoTo Err_Load_Anfangswerte
         Dim filename As String
         ' Adds a backslash only when actpfad lacks one. "C:\Prog" and "C:\Prog\" both give

@@ -19,9 +19,6 @@ Partial Class DPD_WebForm
         Dim Zeile2_Str As String
         Dim PrimKey_Str As String
         Dim rst As New Recordset
-        Dim rst2 As New Recordset
-        Dim rst3 As New Recordset
-        Dim rst4 As New Recordset
 
         On Error GoTo ERR_Sub
 
@@ -305,7 +302,6 @@ ERR_Sub:
     Private Sub vonDatum_TextBox_LostFocus(sender As Object, e As EventArgs) Handles vonDatum_TextBox.LostFocus, bisDatum_TextBox.LostFocus, Listennummer_TextBox.LostFocus
         Dim Dat_Dat As Date
         Dim Datum_Str As String
-        Dim rst As New ADODB.Recordset
 
         On Error GoTo ERR_Sub
 

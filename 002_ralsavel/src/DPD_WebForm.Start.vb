@@ -30,8 +30,6 @@ Partial Friend Class DPD_WebForm
     End Sub
 
     Private Sub DPD_WebForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim Ralsavel_DS As New DataSet
-        Dim Vorblg_Rst As New ADODB.Recordset
         Dim ToolTip1, ToolTip2, ToolTip3 As New ToolTip
         On Error GoTo Error_Handler
 
@@ -68,8 +66,6 @@ Error_Handler:
 
     Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
 
-        Dim Rst2 As New ADODB.Recordset
-        Dim Rst3 As New ADODB.Recordset
         On Error GoTo Error_Handler
 
         ' Parcel details and tracking need a selected row.
@@ -141,7 +137,6 @@ Error_Handler:
         Dim Spalte As Integer
         Dim ConnectStr, Struktur_Name, SQL_Archiv As String
         Dim Vorblg_Rst As New ADODB.Recordset
-        Dim ToolTip1, ToolTip2, ToolTip3 As New ToolTip
         Dim DPDConnection As System.Data.OleDb.OleDbConnection
         Dim DPDDataAdapter As System.Data.OleDb.OleDbDataAdapter
         On Error GoTo Error_Handler

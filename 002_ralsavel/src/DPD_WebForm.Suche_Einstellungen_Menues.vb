@@ -24,9 +24,7 @@ Partial Class DPD_WebForm
 
         ' Widths are written one per line from column 1 on. Column 0 is never stored.
         For i = 1 To (Me.DataGridView1.Columns.Count) - 1
-            Dim actwidth As String
-            actwidth = Me.DataGridView1.Columns(i).Width
-            SW_file.WriteLine(actwidth)
+            SW_file.WriteLine(Me.DataGridView1.Columns(i).Width)
         Next
         SW_file.Close()
         Call MsgBox("Ok", vbInformation)
@@ -57,8 +55,6 @@ L1:
 
         Dim fe As System.IO.StreamReader
         fe = System.IO.File.OpenText(Speicherpfad)
-        Dim zaehler As Integer
-        zaehler = 0
         Dim i As Integer
         Dim s As String
 
@@ -67,7 +63,6 @@ L1:
         For i = 1 To (Me.DataGridView1.Columns.Count) - 1
             s = fe.ReadLine()
             Me.DataGridView1.Columns(i).Width = CLng(s)
-            zaehler = zaehler + 1
         Next
         fe.Close()
         DataGridView1.Refresh()
