@@ -2384,10 +2384,9 @@ local_error:
         ' Tabelle "Nummerntabelle mit PNummer entfernen"
 
         Dbbez = "Nummerntabelle"
-        ' Option 512 is adCmdTableDirect. Recordset.Index and Seek are only available on a table
-        ' opened directly with a keyset cursor, so these open arguments must stay with the Index
-        ' and Seek calls below.
-        sAccount.Open(Dbbez, ErfassungCurrentDB, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic, 512)
+        ' Recordset.Index and Seek are only available on a table opened directly with a keyset
+        ' cursor, so these open arguments must stay with the Index and Seek calls below.
+        sAccount.Open(Dbbez, ErfassungCurrentDB, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic, CommandTypeEnum.adCmdTableDirect)
 
         sAccount.Index = "Nummern_Index"
         ' adSeekFirstEQ moves to the first key equal to PNummer. With no match the recordset
@@ -2435,12 +2434,10 @@ local_error:
         ' reset Err. The handlers in this module call it before Resume. The beep and the modal box
         ' make the caller wait until the user confirms.
         Dim Meldung As String
-        Dim Cr As String
-        Cr = vbCr & vbLf
-        Meldung = "Folgender Fehler ist aufgetreten:" & Cr & Cr
+        Meldung = "Folgender Fehler ist aufgetreten:" & vbCrLf & vbCrLf
         ' The description and number come from the Err object, which reflects the last error
         ' raised on this thread.
-        Meldung = Meldung & Err().Description & Cr
+        Meldung = Meldung & Err().Description & vbCrLf
         Meldung = Meldung & "Number: " & CStr(Err().Number)
         Beep()
         MsgBox(Meldung)

@@ -170,7 +170,7 @@ Err_Button1_Click:
     Private Sub TextBox4_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox4.KeyPress
         On Error Resume Next
         If e.KeyChar < "0" Or e.KeyChar > "9" Then 'wenn Taste keine Zahl, 
-            If e.KeyChar <> Chr(8) Then 'und auch nicht Correctur, dann
+            If e.KeyChar <> vbBack Then 'und auch nicht Correctur, dann
                 e.KeyChar = vbNullChar  'Ascii Code 0 (Nullzeichen) an Windows zurückgeben
                 e.Handled = True        'im Formular unter Standard OK
             End If                      'wirkt e.Keychar = vbNullChar aufheben

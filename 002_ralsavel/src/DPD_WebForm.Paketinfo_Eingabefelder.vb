@@ -214,7 +214,7 @@ Partial Class DPD_WebForm
             ' row's link.
             If Len(Paketverfolgung_Link) > 0 Then
                 Indx = Paketscheinnummern_ComboBox.SelectedIndex
-                Zeile_Str = CType(Paketscheinnummern_ComboBox.Items(Indx), String)
+                Zeile_Str = Paketscheinnummern_ComboBox.Items(Indx)
                 TextBox_Paketverfolgung.Text = Paketverfolgung_Link + Zeile_Str
             End If
         End If
@@ -263,19 +263,19 @@ ERR_Sub:
     Private Sub vonDatum_TextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles vonDatum_TextBox.KeyPress, bisDatum_TextBox.KeyPress
         On Error Resume Next
         ' Enter is swallowed here; the KeyUp handler turns it into a Tab.
-        If e.KeyChar = Chr(13) Then
-            e.KeyChar = Chr(0)
+        If e.KeyChar = vbCr Then
+            e.KeyChar = vbNullChar
             e.Handled = True
         End If
         ' A comma becomes a period so that "1,2,2024" is typed as "1.2.2024".
-        If CType(e.KeyChar, String) = "," Then
+        If e.KeyChar = "," Then
             e.KeyChar = "."
         End If
         ' Only digits, the period and backspace get through. Every other character is replaced by
-        ' Chr(0) and marked handled.
-        If CType(e.KeyChar, String) < "0" Or CType(e.KeyChar, String) > "9" Then
-            If CType(e.KeyChar, String) <> "." And e.KeyChar <> Chr(8) Then
-                e.KeyChar = Chr(0)
+        ' vbNullChar and marked handled.
+        If e.KeyChar < "0" Or e.KeyChar > "9" Then
+            If e.KeyChar <> "." And e.KeyChar <> vbBack Then
+                e.KeyChar = vbNullChar
                 e.Handled = True
             End If
         End If
@@ -373,9 +373,9 @@ ERR_Sub:
         ' Input is uppercased first, so "de" becomes "DE". Only A to Z and backspace remain, which
         ' also drops umlauts.
         e.KeyChar = UCase(e.KeyChar)
-        If CType(e.KeyChar, String) < "A" Or CType(e.KeyChar, String) > "Z" Then
-            If e.KeyChar <> Chr(8) Then
-                e.KeyChar = Chr(0)
+        If e.KeyChar < "A" Or e.KeyChar > "Z" Then
+            If e.KeyChar <> vbBack Then
+                e.KeyChar = vbNullChar
                 e.Handled = True
             End If
         End If
@@ -385,16 +385,16 @@ ERR_Sub:
         On Error Resume Next
         ' Letters are allowed in postcodes but stored in upper case.
         e.KeyChar = UCase(e.KeyChar)
-        If e.KeyChar = Chr(13) Then
-            e.KeyChar = Chr(0)
+        If e.KeyChar = vbCr Then
+            e.KeyChar = vbNullChar
             e.Handled = True
         End If
     End Sub
 
     Private Sub Ort_TextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Ort_TextBox.KeyPress
         On Error Resume Next
-        If e.KeyChar = Chr(13) Then
-            e.KeyChar = Chr(0)
+        If e.KeyChar = vbCr Then
+            e.KeyChar = vbNullChar
             e.Handled = True
         End If
     End Sub
@@ -438,8 +438,8 @@ ERR_Sub:
 
     Private Sub Lieferscheinnummer_Textbox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Lieferscheinnummer_Textbox.KeyPress, Rechnungsnummer_Textbox.KeyPress, Paketscheinnummer_TextBox.KeyPress, Listennummer_TextBox.KeyPress
         On Error Resume Next
-        If e.KeyChar = Chr(13) Then
-            e.KeyChar = Chr(0)
+        If e.KeyChar = vbCr Then
+            e.KeyChar = vbNullChar
             e.Handled = True
         End If
     End Sub

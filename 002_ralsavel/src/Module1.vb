@@ -3020,11 +3020,11 @@ err_shell1:
         Dim tbl_del As New ADODB.Recordset
         On Error GoTo err_del
         accessstr = "Nummerntabelle"
-        ' Option 512 is adCmdTableDirect. Seek works only on a table opened directly with a keyset
-        ' cursor and with the Index property set before the call.
+        ' Seek works only on a table opened directly with a keyset cursor and with the Index
+        ' property set before the call.
         tbl_del.Open(accessstr, ErfassungCurrentDB,
         ADODB.CursorTypeEnum.adOpenKeyset,
-        ADODB.LockTypeEnum.adLockOptimistic, 512)
+        ADODB.LockTypeEnum.adLockOptimistic, ADODB.CommandTypeEnum.adCmdTableDirect)
 
         tbl_del.Index = "Nummern_Index"
         tbl_del.Seek(PNummer, ADODB.SeekEnum.adSeekFirstEQ)
@@ -3075,10 +3075,8 @@ err_del:
     ''' </summary>
     Public Sub ShowError()
         Dim ErrText As String
-        Dim vbcr As String
-        vbcr = Chr(13) + Chr(10)
-        ErrText = "Folgender Fehler ist aufgetreten:" + vbcr + vbcr
-        ErrText = ErrText + Err.Description + vbcr
+        ErrText = "Folgender Fehler ist aufgetreten:" + vbCrLf + vbCrLf
+        ErrText = ErrText + Err.Description + vbCrLf
         ErrText = ErrText + "Number: " & CStr(Err.Number)
         Beep()
         MsgBox(ErrText)
