@@ -162,8 +162,7 @@ Error_Handler:
             ' Without the archive the settings dialog is shown and the process ends; the new path
             ' takes effect only after a restart.
             If Check_Datei_Vorhanden(_ArchivName) = 0 Then
-                ConnectStr = "Die Datei " & _ArchivName & " wurde nicht gefunden, bitte Pfad korrgieren und Programm neu starten"
-                MsgBox(ConnectStr)
+                MsgBox("Die Datei " & _ArchivName & " wurde nicht gefunden, bitte Pfad korrgieren und Programm neu starten")
                 _Allgemein.ShowDialog()
                 Me.Close()
                 End
